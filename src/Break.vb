@@ -78,7 +78,8 @@ Partial Public Class Break
 
         executing = False
         Dispose()
-        My.Forms.TransparentBg.Close()
+        ' Posted, so the backdrop closes once this dialog's own loop has ended.
+        My.Forms.TransparentBg.BeginInvoke(New MethodInvoker(AddressOf My.Forms.TransparentBg.Close))
     End Sub
 
     Private Sub Me_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

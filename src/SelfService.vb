@@ -100,7 +100,7 @@ Module SelfService
 
         rs = ss.RetrieveSet("SELECT breaks FROM breaks")
         With rs
-            If .HasRows Then AddDailyBreaks(.GetValue(0).ToString)
+            If .HasRows Then .Read() : AddDailyBreaks(.GetValue(0).ToString)
         End With
         rs.Close()
     End Sub

@@ -1,0 +1,3 @@
+Public Class Breaks
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class Options
+    Inherits System.Windows.Forms.Form
+End Class
