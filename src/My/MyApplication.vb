@@ -7,6 +7,10 @@ Namespace My
             ss.Disconnect()
             searcherThread.Abort()
             executerThread.Abort()
+            ' Mono lets On Error Resume Next in the workers swallow these aborts, and a worker left
+            ' running keeps the process alive, so the settings are saved and the process ended here.
+            My.Settings.Save()
+            End
 
         End Sub
 
