@@ -41,7 +41,9 @@ Public Class StartTests
         info.EnvironmentVariables("XDG_DATA_HOME") = dir
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim program As Process = Process.Start(info)
-        Assert.True(WaitFor(Function() FindWindow(window) <> 0, 60), "no window " & window)
+        Dim shown As Boolean = WaitFor(Function() FindWindow(window) <> 0, 60)
+        If Not shown Then program.Kill()
+        Assert.True(shown, "no window " & window)
         Return program
     End Function
 
@@ -62,7 +64,7 @@ Public Class StartTests
             Assert.Contains("<value>" & Format(Today, "yyyy-MM-dd") & "</value>", config)
         Finally
             db.Disconnect()
-            program.Kill()
+            If Not program.HasExited Then program.Kill()
         End Try
     End Sub
 
@@ -70,25 +72,32 @@ Public Class StartTests
     Public Sub MissingDatabaseEndsTheProgramAfterItsMessage()
         Dim dir As String = CopyProgram(False)
         Dim program As Process = StartProgram(dir, "App")
+        Try
+            CloseWindow(FindWindow("App"))
 
-        CloseWindow(FindWindow("App"))
-
-        Assert.True(program.WaitForExit(20000), "the program still runs")
-        Assert.Equal(0L, FindWindow("PC WorkBreak"))
-        Assert.False(IO.File.Exists(dir & "/pcwb.db"))
+            Assert.True(program.WaitForExit(20000), "the program still runs")
+            Assert.Equal(0L, FindWindow("PC WorkBreak"))
+            Assert.False(IO.File.Exists(dir & "/pcwb.db"))
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
     End Sub
 
     <Fact>
     Public Sub ClosingTheMainWindowSavesSettingsAndEndsTheProgram()
         Dim dir As String = CopyProgram(True)
         Dim program As Process = StartProgram(dir, "PC WorkBreak")
-        Dim config As String = Directory.GetFiles(dir, "user.config", SearchOption.AllDirectories).Single
-        IO.File.Delete(config)
+        Try
+            Dim config As String = Directory.GetFiles(dir, "user.config", SearchOption.AllDirectories).Single
+            IO.File.Delete(config)
 
-        CloseWindow(FindWindow("PC WorkBreak"))
+            CloseWindow(FindWindow("PC WorkBreak"))
 
-        Assert.True(program.WaitForExit(20000), "the program still runs")
-        Assert.True(IO.File.Exists(config), "settings not saved")
+            Assert.True(program.WaitForExit(20000), "the program still runs")
+            Assert.True(IO.File.Exists(config), "settings not saved")
+        Finally
+            If Not program.HasExited Then program.Kill()
+        End Try
     End Sub
 
 End Class
