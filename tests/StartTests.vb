@@ -28,22 +28,29 @@ Public Class StartTests
         XCloseDisplay(display)
     End Sub
 
-    ''' <summary>The id of the top-level window with this title, or 0.</summary>
-    Private Shared Function FindWindow(ByVal title As String) As Long
+    ''' <summary>The ids of the top-level windows with this title.</summary>
+    Private Shared Function Windows(ByVal title As String) As Long()
         Dim info As New ProcessStartInfo("xwininfo", "-root -children") With {.UseShellExecute = False, .RedirectStandardOutput = True}
-        Dim line As String = Process.Start(info).StandardOutput.ReadToEnd.Split(CChar(vbLf)).FirstOrDefault(Function(l) l.Contains("""" & title & """"))
-        Return If(line Is Nothing, 0, Convert.ToInt64(line.Trim.Split(" "c)(0), 16))
+        Return Process.Start(info).StandardOutput.ReadToEnd.Split(CChar(vbLf)).Where(Function(l) l.Contains(Chr(34) & title & Chr(34))).
+            Select(Function(l) Convert.ToInt64(l.Trim.Split(" "c)(0), 16)).ToArray
     End Function
 
-    Private Shared Function StartProgram(ByVal dir As String, ByVal window As String) As Process
+    ''' <summary>Starts the program and waits for its window with this title; the test's own windows may share it.</summary>
+    Private Shared Function StartProgram(ByVal dir As String, ByVal title As String, ByRef window As Long) As Process
+        Dim before As Long() = Windows(title)
         Dim info As New ProcessStartInfo("mono", "App.exe") With {.WorkingDirectory = dir, .UseShellExecute = False}
         info.EnvironmentVariables("HOME") = dir
         info.EnvironmentVariables("XDG_DATA_HOME") = dir
         info.EnvironmentVariables("MONO_IOMAP") = "all"
         Dim program As Process = Process.Start(info)
-        Dim shown As Boolean = WaitFor(Function() FindWindow(window) <> 0, 60)
+        Dim found As Long
+        Dim shown As Boolean = WaitFor(Function()
+                                           found = Windows(title).Except(before).FirstOrDefault
+                                           Return found <> 0
+                                       End Function, 60)
+        window = found
         If Not shown Then program.Kill()
-        Assert.True(shown, "no window " & window)
+        Assert.True(shown, "no window " & title)
         Return program
     End Function
 
@@ -54,7 +61,7 @@ Public Class StartTests
         Dim db As New TSSIFL.Db.SQLiteService With {.DbFile = dir & "/pcwb.db"}
         db.Connect()
         db.Modify("INSERT INTO queue VALUES('10:00', 'eye_break', '.\pics\eyes.png', 60)")
-        Dim program As Process = StartProgram(dir, "PC WorkBreak")
+        Dim program As Process = StartProgram(dir, "PC WorkBreak", Nothing)
         Try
             Assert.False(program.HasExited)
             Assert.Equal("0", db.Retrieve1V("SELECT COUNT(*) FROM queue"))
@@ -71,12 +78,13 @@ Public Class StartTests
     <Fact>
     Public Sub MissingDatabaseEndsTheProgramAfterItsMessage()
         Dim dir As String = CopyProgram(False)
-        Dim program As Process = StartProgram(dir, "App")
+        Dim message As Long, mainWindows As Long() = Windows("PC WorkBreak")
+        Dim program As Process = StartProgram(dir, "App", message)
         Try
-            CloseWindow(FindWindow("App"))
+            CloseWindow(message)
 
             Assert.True(program.WaitForExit(20000), "the program still runs")
-            Assert.Equal(0L, FindWindow("PC WorkBreak"))
+            Assert.Equal(mainWindows, Windows("PC WorkBreak"))
             Assert.False(IO.File.Exists(dir & "/pcwb.db"))
         Finally
             If Not program.HasExited Then program.Kill()
@@ -86,12 +94,13 @@ Public Class StartTests
     <Fact>
     Public Sub ClosingTheMainWindowSavesSettingsAndEndsTheProgram()
         Dim dir As String = CopyProgram(True)
-        Dim program As Process = StartProgram(dir, "PC WorkBreak")
+        Dim main As Long
+        Dim program As Process = StartProgram(dir, "PC WorkBreak", main)
         Try
             Dim config As String = Directory.GetFiles(dir, "user.config", SearchOption.AllDirectories).Single
             IO.File.Delete(config)
 
-            CloseWindow(FindWindow("PC WorkBreak"))
+            CloseWindow(main)
 
             Assert.True(program.WaitForExit(20000), "the program still runs")
             Assert.True(IO.File.Exists(config), "settings not saved")
