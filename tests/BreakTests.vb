@@ -23,16 +23,25 @@ Public Class BreakTests
         IO.File.Copy("/bin/sleep", dir & "/taskmgr")
         Process.Start("chmod", "+x " & dir & "/taskmgr").WaitForExit()
         Dim taskmgr As Process = Process.Start(dir & "/taskmgr", "60")
-        StartWorker(AddressOf Executer.Start)
+        Dim console As TextWriter = System.Console.Out, printed As New StringWriter
+        System.Console.SetOut(TextWriter.Synchronized(printed))
+        Try
+            StartWorker(AddressOf Executer.Start)
 
-        Dim first As Break = ShownBreak("Rest your eyes and look into the distance.")
-        Assert.NotNull(first)
-        Assert.Equal("00:02", first.lCountdown.Text)
-        Assert.NotNull(first.pb.Image)
-        Assert.True(taskmgr.WaitForExit(3000), "taskmgr still runs behind the backdrop")
-        Assert.NotNull(ShownBreak("Stand up and stretch."))
-        Assert.True(WaitFor(Function() Rows("SELECT COUNT(*) FROM log WHERE actualduration > 0") = 2, 15), "two breaks logged")
+            Dim first As Break = ShownBreak("Rest your eyes and look into the distance.")
+            Assert.NotNull(first)
+            Assert.Equal("00:02", first.lCountdown.Text)
+            Assert.NotNull(first.pb.Image)
+            Assert.True(taskmgr.WaitForExit(3000), "taskmgr still runs behind the backdrop")
+            Assert.NotNull(ShownBreak("Stand up and stretch."))
+            Assert.True(WaitFor(Function() Rows("SELECT COUNT(*) FROM log WHERE actualduration > 0") = 2, 15), "two breaks logged")
+        Finally
+            System.Console.SetOut(console)
+        End Try
 
+        ' The media player stand-in prints the sound that each break's start and end asks for.
+        Assert.Equal(2, Split(printed.ToString, "sounds\start.wav").Length - 1)
+        Assert.Equal(2, Split(printed.ToString, "sounds\end.wav").Length - 1)
         Assert.Equal(0, Rows("SELECT COUNT(*) FROM queue") + Rows("SELECT COUNT(*) FROM todaybreaks"))
         Assert.Equal(1, Rows("SELECT COUNT(*) FROM log WHERE prompt = 'eye_break' AND shouldduration = 2 AND endtime > starttime"))
     End Sub

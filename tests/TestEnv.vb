@@ -62,6 +62,7 @@ Friend Module TestEnv
         xd.Load(dir & "\langs\" & lang & ".xml")
         xeL = xd("LANG_TEXT")
         licenseType = String.Empty : usedDays = 0 : executing = False : nextBreak = String.Empty
+        InitSettings()
         My.Settings.no_break_periods = String.Empty
         My.Settings.no_break_days = String.Empty
         ' An explorer of the test's own records what the program asks to open.
