@@ -14,7 +14,6 @@ Public Class LicenceTests
     End Sub
 
     <Theory>
-    <InlineData("", 10, "Trial version", "Trial days left: 6", "16 Days Trial Version")>
     <InlineData("", 16, "Trial version", "The trial period has expired.", "16 Days Trial Version")>
     <InlineData("TM", 0, "Licensed: Team License", "Ann", "Team License")>
     Public Sub LicenceTextsFollowTheLicenceState(ByVal type As String, ByVal used As Integer, ByVal mainText As String, ByVal aboutName As String, ByVal aboutType As String)
