@@ -42,7 +42,7 @@ Public Class BreakTests
         ' The media player stand-in prints the sound that each break's start and end asks for.
         Assert.Equal(2, Split(printed.ToString, "sounds\start.wav").Length - 1)
         Assert.Equal(2, Split(printed.ToString, "sounds\end.wav").Length - 1)
-        Assert.Equal(0, Rows("SELECT COUNT(*) FROM queue") + Rows("SELECT COUNT(*) FROM todaybreaks"))
+        Assert.True(WaitFor(Function() Rows("SELECT COUNT(*) FROM queue") + Rows("SELECT COUNT(*) FROM todaybreaks") = 0, 5))
         Assert.Equal(1, Rows("SELECT COUNT(*) FROM log WHERE prompt = 'eye_break' AND shouldduration = 2 AND endtime > starttime"))
     End Sub
 
