@@ -109,7 +109,7 @@ Partial Class Main
         Me.MaximizeBox = False
         Me.Name = "Main"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "PC WorkBreak"
+        Me.Text = EFN
         Me.ms.ResumeLayout(False)
         Me.ms.PerformLayout()
         Me.ResumeLayout(False)

@@ -7,7 +7,7 @@ Public Class AboutHelpTests
         Dim about As About = My.MyProject.Forms.About
         about.Show()
 
-        Assert.Equal("About PC WorkBreak", about.Text)
+        Assert.Equal("About " & EFN, about.Text)
         Assert.Equal("Version 2.0 (Build 016)", about.lVer.Text)
         Assert.Equal("Copyright © 2011-2015 Northwind Labs Ltd. All rights reserved.", about.lCopyright.Text)
         Assert.Equal("Trial days left: 13", about.lCUName.Text)

@@ -61,7 +61,7 @@ Public Class StartTests
         Dim db As New TSSIFL.Db.SQLiteService With {.DbFile = dir & "/pcwb.db"}
         db.Connect()
         db.Modify("INSERT INTO queue VALUES('10:00', 'eye_break', '.\pics\eyes.png', 60)")
-        Dim program As Process = StartProgram(dir, "PC WorkBreak", Nothing)
+        Dim program As Process = StartProgram(dir, EFN, Nothing)
         Try
             Assert.False(program.HasExited)
             Assert.Equal("0", db.Retrieve1V("SELECT COUNT(*) FROM queue"))
@@ -78,13 +78,13 @@ Public Class StartTests
     <Fact>
     Public Sub MissingDatabaseEndsTheProgramAfterItsMessage()
         Dim dir As String = CopyProgram(False)
-        Dim message As Long, mainWindows As Long() = Windows("PC WorkBreak")
+        Dim message As Long, mainWindows As Long() = Windows(EFN)
         Dim program As Process = StartProgram(dir, "App", message)
         Try
             CloseWindow(message)
 
             Assert.True(program.WaitForExit(20000), "the program still runs")
-            Assert.Equal(mainWindows, Windows("PC WorkBreak"))
+            Assert.Equal(mainWindows, Windows(EFN))
             Assert.False(IO.File.Exists(dir & "/pcwb.db"))
         Finally
             If Not program.HasExited Then program.Kill()
@@ -95,7 +95,7 @@ Public Class StartTests
     Public Sub ClosingTheMainWindowSavesSettingsAndEndsTheProgram()
         Dim dir As String = CopyProgram(True)
         Dim main As Long
-        Dim program As Process = StartProgram(dir, "PC WorkBreak", main)
+        Dim program As Process = StartProgram(dir, EFN, main)
         Try
             Dim config As String = Directory.GetFiles(dir, "user.config", SearchOption.AllDirectories).Single
             IO.File.Delete(config)
