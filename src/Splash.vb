@@ -43,6 +43,9 @@ Public Class Splash
         End If
 
 
+        ' A failed copy keeps the library already there. From here on a failure is shown and ends
+        ' the process, as the program cannot run without its texts or its database.
+        On Error GoTo StartFailed
         ' The ini file is read only once; the saved setting is used afterwards.
         If My.Settings.lang.Length < 1 Then
             My.Settings.lang = TFile.ReadIni(startPath & "\" & "lang.ini", "Language", "lang")
@@ -61,5 +64,9 @@ Public Class Splash
             .DbPwd = "<DB_PASSWORD>"
             .Connect()
         End With
+        Exit Sub
+StartFailed:
+        MsgBox(Err.Description & vbCrLf & Nosa("stop_execution"), MsgBoxStyle.Critical + MsgBoxStyle.MsgBoxSetForeground)
+        End
     End Sub
 End Class

@@ -57,7 +57,8 @@ Public Class Statistics
 
         Dim grade As Integer
         Dim item As ListViewItem
-        If sdr.HasRows Then
+        ' A failed query leaves sdr empty, and the list and summary empty with it.
+        If sdr IsNot Nothing AndAlso sdr.HasRows Then
             grade = 0
             Do While sdr.Read
                 ' Grade is the percentage of actual to planned seconds, rounded by CInt. For
@@ -94,6 +95,7 @@ Public Class Statistics
             Loop
 
         End If
+        sdr.Close()
 
         ' Column 2 is start_time.
         tlv.ListViewItemSorter = New TSSIFL.UIControl.ListViewItemComparer(2, Windows.Forms.SortOrder.Ascending)

@@ -75,9 +75,10 @@ Public Class StartTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub MissingDatabaseEndsTheProgramAfterItsMessage()
-        Dim dir As String = CopyProgram(False)
+    <Theory, InlineData("pcwb.db"), InlineData("langs/en.xml")>
+    Public Sub MissingDatabaseOrLanguageFileEndsTheProgramAfterItsMessage(ByVal file As String)
+        Dim dir As String = CopyProgram(True)
+        IO.File.Delete(dir & "/" & file)
         Dim message As Long, mainWindows As Long() = Windows(EFN)
         Dim program As Process = StartProgram(dir, "App", message)
         Try
@@ -85,7 +86,7 @@ Public Class StartTests
 
             Assert.True(program.WaitForExit(20000), "the program still runs")
             Assert.Equal(mainWindows, Windows(EFN))
-            Assert.False(IO.File.Exists(dir & "/pcwb.db"))
+            Assert.False(IO.File.Exists(dir & "/" & file))
         Finally
             If Not program.HasExited Then program.Kill()
         End Try

@@ -29,6 +29,14 @@ Public Class StatisticsTests
         Log(4, 1, 60, 60)
         Raise(st.t, "OnTick", EventArgs.Empty)
         Assert.Equal(3, st.tlv.Items.Count)
+
+        ' A failed query empties the list and summary; run on its own thread, so a reload that never ends fails.
+        ss.Modify("ALTER TABLE log RENAME TO log_old")
+        Dim reload As New Thread(Sub() Raise(st.t, "OnTick", EventArgs.Empty)) With {.IsBackground = True}
+        reload.Start()
+        Assert.True(reload.Join(20000), "the reload never ends")
+        Assert.Equal(0, st.tlv.Items.Count)
+        Assert.Equal({"", "", "", "", ""}, {st.lGrade.Text, st.lScore.Text, st.lTimes.Text, st.lSDuration.Text, st.lADuration.Text})
         st.Dispose()
     End Sub
 
