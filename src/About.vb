@@ -40,8 +40,8 @@ Public Class About
         ' prefix repeats.
         Text = Nosa("about") & Text
         lMember.Text = Nosa("ph_solution")
-        lVer.Text = Nosa("version") & "2.0 (" & Nosa("build") & "016)"
-        lCopyright.Text = Nosa("copyright") & "2011-2015 Northwind Labs Ltd. " & Nosa("rights")
+        lVer.Text = Nosa("version") & MAIN_VER & " (" & Nosa("build") & BUILD_VER & ")"
+        lCopyright.Text = Nosa("copyright") & COPYRIGHT & " Northwind Labs Ltd. " & Nosa("rights")
         tt.SetToolTip(pbCompLogo, Nosa("comp_home"))
         tt.SetToolTip(pbProdLogo, Nosa("prod_home"))
 

@@ -17,7 +17,7 @@ Partial Public Class Break
         If Not startPath Like "*Debug" Then
             On Error Resume Next
         End If
-        Shell(String.Format("explorer ""{0}break.htm""", "http://www.vendor.example/pc-work-break/help/manual/"), AppWinStyle.NormalFocus, False)
+        Shell(String.Format("explorer ""{0}break.htm""", HELP_BASE), AppWinStyle.NormalFocus, False)
     End Sub
 
     Public Sub New()

@@ -136,15 +136,15 @@ Public Class Statistics
 
         ' Each label's position depends on the one to its left, because AutoSize widths change
         ' with the text.
-        pb.Left = lGradeP.Left + lGradeP.Width + 9
-        lGrade.Left = pb.Left + pb.Width + 9
-        lScoreP.Left = lGrade.Left + lGrade.Width + 9
-        lScore.Left = lScoreP.Left + lScoreP.Width + 9
-        lTimesP.Left = lScore.Left + lScore.Width + 9
-        lTimes.Left = lTimesP.Left + lTimesP.Width + 9
-        lSDuration.Left = lSDurationP.Left + lSDurationP.Width + 9
-        lADurationP.Left = lSDuration.Left + lSDuration.Width + 9
-        lADuration.Left = lADurationP.Left + lADurationP.Width + 9
+        pb.Left = lGradeP.Left + lGradeP.Width + BS
+        lGrade.Left = pb.Left + pb.Width + BS
+        lScoreP.Left = lGrade.Left + lGrade.Width + BS
+        lScore.Left = lScoreP.Left + lScoreP.Width + BS
+        lTimesP.Left = lScore.Left + lScore.Width + BS
+        lTimes.Left = lTimesP.Left + lTimesP.Width + BS
+        lSDuration.Left = lSDurationP.Left + lSDurationP.Width + BS
+        lADurationP.Left = lSDuration.Left + lSDuration.Width + BS
+        lADuration.Left = lADurationP.Left + lADurationP.Width + BS
 
     End Sub
 
