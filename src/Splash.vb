@@ -61,7 +61,7 @@ Public Class Splash
                 End
             End If
             'open db
-            .DbPwd = "<DB_PASSWORD>"
+            .DbPwd = DB_PASSWD
             .Connect()
         End With
         Exit Sub
