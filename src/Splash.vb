@@ -24,16 +24,16 @@ Public Class Splash
         ' This call is required by the designer.
         InitializeComponent()
         startPath = Application.StartupPath
-        Dim valueEA As String = Nothing
+        Dim programFilesX86 As String = Nothing
 
         ' ProgramFiles(x86) exists only on 64-bit Windows, so a non-empty value picks the 64-bit
         ' library; the copy must finish before SQLite is first loaded.
-        valueEA = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
-        If valueEA Is Nothing Then
+        programFilesX86 = System.Environment.GetEnvironmentVariable("ProgramFiles(x86)")
+        If programFilesX86 Is Nothing Then
             FileIO.FileSystem.CopyFile(startPath & "\" & "System.Data.SQLite.32.dll",
                 startPath & "\" & "System.Data.SQLite.dll", True)
         Else
-            If valueEA.Length > 0 Then
+            If programFilesX86.Length > 0 Then
                 FileIO.FileSystem.CopyFile(startPath & "\" & "System.Data.SQLite.64.dll",
                 startPath & "\" & "System.Data.SQLite.dll", True)
             Else
