@@ -60,7 +60,7 @@ Public Class Main
     Private Sub Lang_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not startPath Like "*Debug" Then On Error Resume Next
 
-        My.Settings.lang = langCodes(miLanguage.DropDownItems.IndexOf(DirectCast(sender, ToolStripItem)))
+        My.Settings.lang = langCodes(miLanguage.DropDownItems.IndexOf(sender))
         My.Settings.Save()
         xd.Load(startPath & "\" & "langs\" & My.Settings.lang & ".xml")
         xeL = xd("LANG_TEXT")
