@@ -159,7 +159,7 @@ Public Class Statistics
 
     End Sub
 
-    Private Sub lv_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles tlv.ColumnClick
+    Private Sub tlv_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles tlv.ColumnClick
         If Not startPath Like "*Debug" Then On Error Resume Next
 
         ' One shared direction flips on every click, even when the clicked column changes.
